@@ -4,9 +4,6 @@
 ' </auto-generated>
 '------------------------------------------------------------------------------
 
-Option Strict On
-Option Explicit On
-
 Imports System
 
 Namespace My.Resources

@@ -4,10 +4,6 @@
 ' </auto-generated>
 '------------------------------------------------------------------------------
 
-Option Strict On
-Option Explicit On
-
-
 Namespace My
 
     Partial Friend Class MyApplication
