@@ -88,6 +88,13 @@ Public Class LockScreen
             WaitFor(Function() Not TimetableColumn().All(AddressOf IsBlack), seconds)
     End Function
 
+    ''' <summary>Starts a quick lock and waits for its reveal.</summary>
+    Public Shared Function Revealed(Optional timetable As String = Nothing) As LockScreen
+        Dim lock As New LockScreen("alwstart0", timetable)
+        Assert.True(lock.WaitRevealed(8), "not revealed within 8 s")
+        Return lock
+    End Function
+
     Public Function Path(name As String) As String
         Return IO.Path.Combine(Folder, name)
     End Function

@@ -14,8 +14,7 @@ Public Class LockTests
 
     <Fact>
     Public Sub QuickLockRevealsTimetableAndTextOneSecondAfterTheFadeIn()
-        Using lock As New LockScreen("alwstart0")
-            Assert.True(lock.WaitRevealed(8), "not revealed within 8 s")
+        Using lock = Revealed()
             Assert.True(WaitFor(Function() TextBrightness() > 100, 3), "no text")
             Assert.False(lock.Program.HasExited)
             Assert.True(Date.TryParse(IO.File.ReadAllText(lock.Path("liveport/UnlockRe.dll")), Nothing))
@@ -34,8 +33,7 @@ Public Class LockTests
 
     <Fact>
     Public Sub TodaysTimetableShowsListedCodesAndLeavesUnknownOnesBlank()
-        Using lock As New LockScreen("alwstart0", "语文" & StrDup(24, "X"))
-            Assert.True(lock.WaitRevealed(8), "not revealed within 8 s")
+        Using lock = Revealed("语文" & StrDup(24, "X"))
             Dim column = TimetableColumn()
             Dim top = Array.FindIndex(column, Function(c) Not IsBlack(c))
             ' X1 with the separator below it, then X2, which stays black.
@@ -47,8 +45,7 @@ Public Class LockTests
 
     <Fact>
     Public Sub TimeDateAndCountdownTickAndBrightenToGrey()
-        Using lock As New LockScreen("alwstart0")
-            Assert.True(lock.WaitRevealed(8), "not revealed within 8 s")
+        Using lock = Revealed()
             ' Mono may warn of X locale modifiers at start; from here on the clock ticks.
             lock.Errors.Clear()
             Threading.Thread.Sleep(4000)

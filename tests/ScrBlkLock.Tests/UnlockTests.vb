@@ -2,12 +2,6 @@ Imports ScrBlkLock.Tests.LockScreen
 
 ''' <summary>Jobs 6 to 9: a click, a mouse move, a drive or a key unlocks, and the log tool hears why.</summary>
 Public Class UnlockTests
-    Private Shared Function Revealed() As LockScreen
-        Dim lock As New LockScreen("alwstart0")
-        Assert.True(lock.WaitRevealed(8), "not revealed within 8 s")
-        Return lock
-    End Function
-
     Private Shared Sub AssertUnlockedFor(lock As LockScreen, reason As String)
         Assert.True(lock.Program.WaitForExit(5000), "still locked")
         Assert.Equal({"ScrBlkLock" & reason}, lock.LogLines().Select(Function(line) line.Substring(20)))
