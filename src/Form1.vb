@@ -1,18 +1,18 @@
 Public Class Form1
     Public weekcode$
     ''' <summary>
-    ''' a and b hold cursor samples from alternating dispose_key ticks, and d and g hold the
-    ''' matching reads of UnlockRe.dll.
+    ''' CursorA and CursorB hold cursor samples from alternating dispose_key ticks, and UnlockReA
+    ''' and UnlockReB hold the matching reads of UnlockRe.dll.
     ''' </summary>
-    Public a As Point
-    Public b As Point
+    Public CursorA As Point
+    Public CursorB As Point
     ''' <summary>
     ''' Chooses which sample pair the next dispose_key tick fills.
     ''' </summary>
-    Public c%
-    Public f% '计时器计数器
-    Public d As String
-    Public g As String
+    Public SampleTurn%
+    Public DisposeKeyTicks% '计时器计数器
+    Public UnlockReA As String
+    Public UnlockReB As String
     Public AnmtinTime% = 0
     Public anmtingstartbeforeloction%
     Public BSClock% = 0 '蓝屏专用时钟
@@ -706,34 +706,35 @@ Lae:    Me.Dispose()
     End Sub
 
     Private Sub dispose_key_Tick(sender As Object, e As EventArgs) Handles dispose_key.Tick
-        ' f only holds off the comparison for the first two ticks.
-        f += 1
-        If c = 1 Then
-            c = 0
+        ' DisposeKeyTicks only holds off the comparison for the first two ticks.
+        DisposeKeyTicks += 1
+        If SampleTurn = 1 Then
+            SampleTurn = 0
             On Error Resume Next
-            d = IO.File.ReadAllText(Application.StartupPath + "\liveport\UnlockRe.dll")
-            a = New Point(Cursor.Position.X, Cursor.Position.Y)
+            UnlockReA = IO.File.ReadAllText(Application.StartupPath + "\liveport\UnlockRe.dll")
+            CursorA = New Point(Cursor.Position.X, Cursor.Position.Y)
 
         Else
-            c = 1
+            SampleTurn = 1
             On Error Resume Next
-            g = IO.File.ReadAllText(Application.StartupPath + "\liveport\UnlockRe.dll")
-            b = New Point(Cursor.Position.X, Cursor.Position.Y)
+            UnlockReB = IO.File.ReadAllText(Application.StartupPath + "\liveport\UnlockRe.dll")
+            CursorB = New Point(Cursor.Position.X, Cursor.Position.Y)
         End If
-        ' c starts at 0, so tick 1 fills g and b and tick 2 fills d and a. Comparing before tick 3
-        ' would test a filled sample against Nothing or an empty point and dismiss at once.
-        If f < 3 Then
+        ' SampleTurn starts at 0, so tick 1 fills UnlockReB and CursorB and tick 2 fills UnlockReA
+        ' and CursorA. Comparing before tick 3 would test a filled sample against Nothing or an
+        ' empty point and dismiss at once.
+        If DisposeKeyTicks < 3 Then
             Return
         End If
         Dim evnt$
         ' The two samples are 200 ms apart. A move of more than 10 px on either axis within that
         ' window dismisses; a move of exactly 10 px does not.
-        If a.X - b.X > 10 Or a.X - b.X < -10 Then
+        If CursorA.X - CursorB.X > 10 Or CursorA.X - CursorB.X < -10 Then
             mk_op_to_0_and_dispose.Enabled = True
             evnt = "因为移动鼠标，所以解除锁屏"
             Process.Start(Application.StartupPath + "\eventlogsmgr.exe", Application.ProductName + evnt)
         End If
-        If a.Y - b.Y > 10 Or a.Y - b.Y < -10 Then
+        If CursorA.Y - CursorB.Y > 10 Or CursorA.Y - CursorB.Y < -10 Then
             mk_op_to_0_and_dispose.Enabled = True
             evnt = "因为移动鼠标，所以解除锁屏"
             Process.Start(Application.StartupPath + "\eventlogsmgr.exe", Application.ProductName + evnt)
@@ -741,7 +742,7 @@ Lae:    Me.Dispose()
         ' Any change in the file content between two reads 200 ms apart is treated as a drive
         ' insertion. A failed read keeps the older value, so a missing file alone does not trigger
         ' this.
-        If d <> g Then
+        If UnlockReA <> UnlockReB Then
             mk_op_to_0_and_dispose.Enabled = True
             evnt = "因为有驱动器插入，所以解除锁屏"
             Process.Start(Application.StartupPath + "\eventlogsmgr.exe", Application.ProductName + evnt)
