@@ -64,7 +64,7 @@ Lae:    Me.Dispose()
         wait_to_mk_op.Enabled = False
     End Sub
 
-    Private Sub mk_op_to_100_Tick(sender As Object, e As EventArgs) Handles mk_op_to_50.Tick
+    Private Sub mk_op_to_50_Tick(sender As Object, e As EventArgs) Handles mk_op_to_50.Tick
         ' Fade-in takes about 10 ticks of 0.01 to reach 0.1, about 5 ticks of 0.02 to reach 0.2,
         ' then 0.01 per tick until above 0.3. That is roughly 26 ticks, about half a second at 20
         ' ms.
