@@ -669,12 +669,12 @@ Lae:    Me.Dispose()
             DateNowShow.Text = Now.Year & "年" & Now.Month & "月" & Now.Day & "日 " &
             WeekdayName(Weekday(Now), False, FirstDayOfWeek.System)
         Else
-            Dim a% = Weekday(Now) - 1
-            If a = 0 Then
-                a = 7
+            Dim weekdayNumber% = Weekday(Now) - 1
+            If weekdayNumber = 0 Then
+                weekdayNumber = 7
             End If
             DateNowShow.Text = Now.Year & "年" & Now.Month & "月" & Now.Day & "日 " &
-            WeekdayName(a, False, FirstDayOfWeek.System)
+            WeekdayName(weekdayNumber, False, FirstDayOfWeek.System)
         End If
         Dim gkrqZ As Date
         gkrqZ = CDate("2022/6/7 9:0:0")
