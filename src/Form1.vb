@@ -712,13 +712,13 @@ Lae:    Me.Dispose()
             SampleTurn = 0
             On Error Resume Next
             UnlockReA = IO.File.ReadAllText(Application.StartupPath + "\liveport\UnlockRe.dll")
-            CursorA = New Point(Cursor.Position.X, Cursor.Position.Y)
+            CursorA = Cursor.Position
 
         Else
             SampleTurn = 1
             On Error Resume Next
             UnlockReB = IO.File.ReadAllText(Application.StartupPath + "\liveport\UnlockRe.dll")
-            CursorB = New Point(Cursor.Position.X, Cursor.Position.Y)
+            CursorB = Cursor.Position
         End If
         ' SampleTurn starts at 0, so tick 1 fills UnlockReB and CursorB and tick 2 fills UnlockReA
         ' and CursorA. Comparing before tick 3 would test a filled sample against Nothing or an
