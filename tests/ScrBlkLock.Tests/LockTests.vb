@@ -1,6 +1,6 @@
 Imports ScrBlkLock.Tests.LockScreen
 
-''' <summary>Jobs 1 to 5: the program locks, reveals the timetable and the clock, or refuses.</summary>
+''' <summary>The program locks, reveals the timetable and the clock, or refuses.</summary>
 Public Class LockTests
     <Fact>
     Public Sub LockCoversTheScreenAndRevealsFifteenSecondsAfterTheFadeIn()

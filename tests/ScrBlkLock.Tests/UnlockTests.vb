@@ -1,6 +1,6 @@
 Imports ScrBlkLock.Tests.LockScreen
 
-''' <summary>Jobs 6 to 9: a click, a mouse move, a drive or a key unlocks, and the log tool hears why.</summary>
+''' <summary>A click, a mouse move, a drive or a key unlocks, and the log tool hears why.</summary>
 Public Class UnlockTests
     Private Shared Sub AssertUnlockedFor(lock As LockScreen, reason As String)
         Assert.True(lock.Program.WaitForExit(5000), "still locked")
