@@ -16,7 +16,7 @@ Public Class LockScreen
     Public Sub New(args As String, Optional timetable As String = Nothing)
         CopyFolder(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "app"), Folder)
         If timetable IsNot Nothing Then
-            IO.File.WriteAllText(IO.Path.Combine(Folder, "lib/user/lsnsd_" & "gabcdef"(Now.DayOfWeek) & ".dll"), timetable)
+            IO.File.WriteAllText(Path("lib/user/lsnsd_" & "gabcdef"(Now.DayOfWeek) & ".dll"), timetable)
         End If
         Xdo("mousemove 10 10")
         Dim info As New ProcessStartInfo("mono", "ScrBlkLock.exe " & args) With {
